@@ -5,7 +5,7 @@
 ''' It is loaded on the first call, so a missing file or entry point raises an exception at that
 ''' call, not at startup.
 ''' </summary>
-Module M_YKB_POS_Communication_DLL
+Public Module M_YKB_POS_Communication_DLL
 
 	''' <summary>
 	''' Arguments bind by position only, so this order must match the native export exactly.
